@@ -904,7 +904,8 @@ Err_Renamed:
 
     End Sub
 
-    Private Sub txtData_Change(ByVal Index As Integer)
+    Private Sub txtData_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtData.TextChanged
+        Dim Index As Short = txtData.GetIndex(eventSender)
         Select Case Index
             Case 4
                 '-- Pulse ON
