@@ -9,12 +9,12 @@ Namespace Global.AxOposCashDrawer_CCO
         Inherits Control
         Implements ISupportInitialize
 
-        Public Const OPOS_SUCCESS As Integer = 0
-        Public Const OPOS_E_CLOSED As Integer = 101
-        Public Const OPOS_E_NOTCLAIMED As Integer = 103
-        Public Const OPOS_E_DISABLED As Integer = 105
-        Public Const OPOS_E_ILLEGAL As Integer = 106
-        Public Const OPOS_E_NOEXIST As Integer = 109
+        Private Const OPOS_SUCCESS As Integer = 0
+        Private Const OPOS_E_CLOSED As Integer = 101
+        Private Const OPOS_E_NOTCLAIMED As Integer = 103
+        Private Const OPOS_E_DISABLED As Integer = 105
+        Private Const OPOS_E_ILLEGAL As Integer = 106
+        Private Const OPOS_E_NOEXIST As Integer = 109
 
         Private mblnOpened As Boolean
         Private mblnClaimed As Boolean
