@@ -168,9 +168,10 @@ Friend Class OPOSCls
             oInterfaceData.cbSize = Len(oInterfaceData)
             ret = SetupDiEnumDeviceInterfaces(hDevInfo, Nothing, guid, intCnt, oInterfaceData)
             blnMoreData = (ret <> 0)
+            ' The end of the list fails with ERROR_NO_MORE_ITEMS, the ordinary exit.
             If Not blnMoreData Then
 
-                MsgBox(Err.LastDllError.ToString())
+                If Err.LastDllError <> ERROR_NO_MORE_ITEMS Then MsgBox(Err.LastDllError.ToString())
 
             Else
 
@@ -353,10 +354,9 @@ Friend Class OPOSCls
         Clear()
 
         Dim strCheck As String
-        ' This takes just the last character of strDeviceType, because the start position and the
-        ' whole remaining length are both Len. "xxxS" gives "S". An empty strDeviceType gives
-        ' start position 0, which Mid rejects.
-        strCheck = Mid(strDeviceType, Len(strDeviceType), Len(strDeviceType))
+        ' This takes just the last character of strDeviceType: "xxxS" gives "S", and an empty
+        ' strDeviceType gives "".
+        strCheck = Right(strDeviceType, 1)
 
         If strCheck = "S" Then
 
@@ -650,6 +650,13 @@ Friend Class OPOSCls
         Dim i As Integer
         Dim intCount As Short
 
+        ' This must be computed before mstrKeyName is overwritten below, because it names the old
+        ' key to delete.
+        Dim strKey As String = GetSubKeyName(mstrDeviceClass, mstrKeyName, False)
+        If ExistKeyName(strKey) Then DeleteKeyName(strKey)
+        ' With the old key gone, strKeyName becomes the free name that Save(True) will pick below.
+        Call GetSubKeyName(mstrDeviceClass, strKeyName, True)
+
         Call GetLDN(strNames, strValues, intCount)
 
         If intCount > 0 Then
@@ -669,10 +676,6 @@ Friend Class OPOSCls
 
         End If
 
-        ' This must be computed before mstrKeyName is overwritten below, because it names the old
-        ' key to delete.
-        Dim strKey As String = GetSubKeyName(mstrDeviceClass, mstrKeyName, False)
-        If ExistKeyName(strKey) Then DeleteKeyName(strKey)
         mstrKeyName = strKeyName
         Save(True)
 
@@ -738,9 +741,8 @@ Friend Class OPOSCls
         SetParitySel(strKey, mstrParitySel)
         SetPort(strKey, mstrPort)
         ' The last character of the device name decides which extra values are written. "U" names
-        ' also store VID, PID and the symbolic link. An empty mstrDeviceName gives Mid a start of
-        ' 0, which it rejects.
-        Dim strTest As String = Mid(mstrDeviceName, Len(mstrDeviceName), 1)
+        ' also store VID, PID and the symbolic link.
+        Dim strTest As String = Right(mstrDeviceName, 1)
         If strTest = "U" Then
             SetVid(strKey, mstrVid)
             SetPid(strKey, mstrPid)

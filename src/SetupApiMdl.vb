@@ -7,6 +7,7 @@ Module SetupApiMdl
     Public Const DIGCF_PRESENT As Integer = &H2
     Public Const DIGCF_DEVICEINTERFACE As Integer = &H10
     Public Const INVALID_HANDLE_VALUE As Integer = -1
+    Public Const ERROR_NO_MORE_ITEMS As Integer = 259
 
 End Module
 

@@ -34,8 +34,14 @@ Module SetupApiStub
         Return 1
     End Function
 
+    ''' <summary>
+    ''' Past the end of the list it fails with ERROR_NO_MORE_ITEMS as the last DLL error.
+    ''' </summary>
     Public Function SetupDiEnumDeviceInterfaces(ByVal DeviceInfoSet As IntPtr, ByVal DeviceInfoData As IntPtr, ByRef InterfaceClassGuid As Guid, ByVal MemberIndex As Integer, ByRef DeviceInterfaceData As SP_DEVICE_INTERFACE_DATA) As Integer
-        If MemberIndex >= mcolLists(DeviceInfoSet.ToInt64()).Count Then Return 0
+        If MemberIndex >= mcolLists(DeviceInfoSet.ToInt64()).Count Then
+            GetType(Runtime.InteropServices.Marshal).GetMethod("SetLastWin32Error", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {ERROR_NO_MORE_ITEMS})
+            Return 0
+        End If
         DeviceInterfaceData.InterfaceGuid = InterfaceClassGuid
         DeviceInterfaceData.Reserved = MemberIndex
         Return 1

@@ -129,6 +129,12 @@ Public Class OPOSClsTests
         Dim objKey As RegistryKey = HKEY_LOCAL_MACHINE.OpenSubKey(CashDrawerKey)
         Assert.Equal("Counter", objKey.GetValue("Till"))
         Assert.Equal("StandardCashP", objKey.GetValue("Slip"))
+
+        objOPOS.RenameKey("StandardCashP")
+        Assert.Equal("StandardCashP_2", objOPOS.mstrKeyName)
+        objKey = HKEY_LOCAL_MACHINE.OpenSubKey(CashDrawerKey)
+        Assert.Equal("StandardCashP_2", objKey.GetValue("Till"))
+        Assert.Equal("StandardCashP", objKey.GetValue("Slip"))
     End Sub
 
     <Fact>
