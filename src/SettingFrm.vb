@@ -337,14 +337,12 @@ Friend Class SettingFrm
 
             .mstrPort = GetPort()
 
-            ' Only the last character of the port text counts: "USB003" gives 3, while "COM10" and
-            ' "TCP9100" give 0. A port text ending in a non-digit makes CShort throw, and Save has
-            ' no handler for that.
-            intIndex = CShort(VB.Right(.mstrPort, 1))
+            ' The number after the three-letter port kind counts: "USB003" gives 3 and "USB010"
+            ' gives 10. A port text without a number, such as "USB" or "", gives 0.
+            intIndex = Val(Mid(.mstrPort, 4))
 
             If intIndex >= 0 Then
-                ' The device index is zero-based, so "USB003" asks for device 2, and "COM10" or
-                ' "TCP9100" pass -1.
+                ' The device index is zero-based, so "USB003" asks for device 2.
                 .mstrSymbolicLink = GetSymbolicLink(intIndex - 1)
                 .mlngBaudrate = GetBaudrate()
                 .mlngBitLength = GetBitLength()
@@ -433,7 +431,7 @@ Friend Class SettingFrm
 
                         ' Names come from i+1: i = 0 gives "USB001" and i = 10 gives "USB011".
                         For i = 0 To intCount - 1
-                            If i < 10 Then
+                            If i < 9 Then
                                 strPort = "USB00" & CStr(i + 1)
                             Else
                                 strPort = "USB0" & CStr(i + 1)
@@ -489,7 +487,7 @@ Err_Renamed:
     Private Function GetSymbolicLink(ByVal Index As Integer) As String
         Dim intCount As Integer
 
-        If Mid(gobjOPOS.mstrDeviceName, Len(gobjOPOS.mstrDeviceName), 1) = "U" Then
+        If VB.Right(gobjOPOS.mstrDeviceName, 1) = "U" Then
             intCount = gobjOPOS.NumberofDevicesV3(gobjOPOS.mstrDriverClassGUID)
 
             If intCount <> 0 Then
@@ -554,7 +552,7 @@ Err_Renamed:
                 Case 10 : cboData(1).Text = "115200 bps"
             End Select
         ElseIf Mid(gobjOPOS.mstrPort, 1, 4) = "GPIO" Then
-            cboData(1).Items.Add("9600 bps")
+            cboData(1).Text = "9600 bps"
         End If
 
         Exit Sub
@@ -796,10 +794,10 @@ Err_Renamed:
     End Sub
 
     ''' <summary>
-    ''' Expects numeric text. There is no IsNumeric check here, so CInt throws on anything else.
+    ''' Val keeps only the leading number, so a non-numeric text returns 0.
     ''' </summary>
     Private Function GetConnectorPinNo() As Integer
-        GetConnectorPinNo = CInt(cboData(7).Text)
+        GetConnectorPinNo = CInt(Val(cboData(7).Text))
     End Function
 
 

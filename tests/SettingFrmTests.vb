@@ -82,6 +82,15 @@ Public Class SettingFrmTests
         Assert.Equal(7, objLoaded.mlngBaudrate)
         Assert.Equal(1, objLoaded.mlngOpenLevel)
         Assert.Equal(150, objLoaded.mlngPulseOffTime)
+
+        frmSetting = OpenDialog("StandardCashU")
+        frmSetting.cboData(0).Text = "USB"
+        frmSetting.cboData(7).Text = "x"
+        frmSetting._cmdExecute_1.PerformClick()
+        Assert.True(frmSetting.IsDisposed)
+        objLoaded = LoadDevice("CashDrawer", "StandardCashU")
+        Assert.Equal("USB", objLoaded.mstrPort)
+        Assert.Equal(0, objLoaded.mlngConnectorPinNo)
     End Sub
 
     <Fact>
