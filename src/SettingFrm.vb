@@ -109,7 +109,7 @@ Friend Class SettingFrm
             SetBitLength(.mlngBitLength)
 
             'Set Parity
-            SettngParity(.mstrParitySel)
+            SettingParity(.mstrParitySel)
             SetParity(.mlngParity)
 
             'Set Stop
@@ -623,7 +623,7 @@ Err_Renamed:
     End Function
 
 
-    Private Sub SettngParity(ByVal strParitySel As String)
+    Private Sub SettingParity(ByVal strParitySel As String)
         Dim i As Integer
         Dim strArray As Object
 
