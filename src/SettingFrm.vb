@@ -467,12 +467,12 @@ Friend Class SettingFrm
     ''' If assigning the text raises an error, the first list entry is selected instead.
     ''' </summary>
     Private Sub SetPort(ByVal strPort As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         cboData(0).Text = strPort
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
         cboData(0).SelectedIndex = 0
     End Sub
 
@@ -539,7 +539,7 @@ Err_Renamed:
     End Sub
 
     Private Sub SetBaudrate(ByVal lngBaudrate As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         If Mid(gobjOPOS.mstrPort, 1, 3) = "COM" Then
             Select Case lngBaudrate
@@ -556,7 +556,7 @@ Err_Renamed:
         End If
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
         cboData(1).SelectedIndex = 0
     End Sub
 
@@ -600,7 +600,7 @@ Err_Renamed:
     End Sub
 
     Private Sub SetBitLength(ByVal lngBitLength As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Select Case lngBitLength
             Case 0 : cboData(2).Text = "7 bit"
@@ -608,7 +608,7 @@ Err_Renamed:
         End Select
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
     End Sub
 
     ''' <summary>
@@ -647,7 +647,7 @@ Err_Renamed:
     End Sub
 
     Private Sub SetParity(ByVal lngParity As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Select Case lngParity
             Case 0 : cboData(3).Text = "NONE"
@@ -656,7 +656,7 @@ Err_Renamed:
         End Select
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
     End Sub
 
     Private Function GetParity() As Integer
@@ -687,7 +687,7 @@ Err_Renamed:
     End Sub
 
     Private Sub SetStop(ByVal lngStop As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Select Case lngStop
             Case 1
@@ -697,7 +697,7 @@ Err_Renamed:
         End Select
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
     End Sub
 
     ''' <summary>
@@ -733,7 +733,7 @@ Err_Renamed:
     End Sub
 
     Private Sub SetHandShake(ByVal lngHandShake As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Select Case lngHandShake
             Case 2
@@ -741,7 +741,7 @@ Err_Renamed:
         End Select
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
         cboData(5).SelectedIndex = 0
     End Sub
 
@@ -761,11 +761,11 @@ Err_Renamed:
     End Sub
 
     Private Sub SetOpenLevel(ByVal lngOpenLevel As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         cboData(6).Text = CStr(lngOpenLevel)
         Exit Sub
-Err_Renamed:
+ErrHandler:
         cboData(6).SelectedIndex = 0
     End Sub
 
@@ -785,11 +785,11 @@ Err_Renamed:
     End Sub
 
     Private Sub SetConnectorPinNo(ByVal lngConnectorPinNo As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         cboData(7).Text = CStr(lngConnectorPinNo)
         Exit Sub
-Err_Renamed:
+ErrHandler:
         cboData(7).SelectedIndex = 0
     End Sub
 
