@@ -227,11 +227,9 @@ Friend Class OPOSCls
     ''' </summary>
     Public Function GetDeviceIDV3(ByVal DriverClassGUID As String, ByVal Index As Integer) As String
 
-        Dim intIndex As Integer = Index
-        Dim intBuf As Integer = 0
         Dim strDeviceId As String
         Dim intBufSize As Integer
-        intBufSize = PBUTIL_GetDeviceID(DriverClassGUID, intIndex, intBuf, CStr(Nothing))
+        intBufSize = PBUTIL_GetDeviceID(DriverClassGUID, Index, 0, Nothing)
         strDeviceId = Space(intBufSize)
         PBUTIL_GetDeviceID(DriverClassGUID, Index, intBufSize, strDeviceId)
 
@@ -344,8 +342,7 @@ Friend Class OPOSCls
 
     Public Function NumberofDevicesV3(ByVal guid As String) As Integer
 
-        Dim lRet As Long = PBUTIL_NumberofDevices(guid)
-        Return lRet
+        Return PBUTIL_NumberofDevices(guid)
 
     End Function
 

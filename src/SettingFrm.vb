@@ -69,8 +69,6 @@ Friend Class SettingFrm
     End Sub
 
     Private Sub SettingFrm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim IsRevision As Object = True
-
         '-- 2009.12.17
         With Me
             .Text = gobjOPOS.mstrDeviceName & " Device Settings "
@@ -320,7 +318,6 @@ Friend Class SettingFrm
 
         End With
 
-        IsRevision = False
     End Sub
 
     ''' <summary>
@@ -329,11 +326,8 @@ Friend Class SettingFrm
     ''' </summary>
     Private Sub Save()
         Dim intIndex As Integer
-        Dim objOPOS As OPOSCls
 
-        objOPOS = gobjOPOS
-
-        With objOPOS
+        With gobjOPOS
 
             .mstrPort = GetPort()
 
@@ -395,7 +389,6 @@ Friend Class SettingFrm
         Dim i As Integer
         Dim intCount As Integer
         Dim strPort As String
-        Dim objOPOS As OPOSCls
 
         cboData(0).Items.Clear()
 
@@ -411,9 +404,7 @@ Friend Class SettingFrm
             cboData(0).Items.Add("COM9")
             cboData(0).Items.Add("COM10")
         Else
-            objOPOS = gobjOPOS
-
-            With objOPOS
+            With gobjOPOS
                 If Mid(.mstrPort, 1, 3) = "USB" Then
                     'USBF001~
                     intCount = .NumberofDevicesV3(gobjOPOS.mstrDriverClassGUID)
