@@ -178,15 +178,15 @@ Friend Class OPOSCls
                 ' The first call passes no detail buffer and is used only to learn the required
                 ' size in oRequiredSize.
                 ret = SetupDiGetDeviceInterfaceDetail(hDevInfo, oInterfaceData, Nothing, oDetailData.cbSize, oRequiredSize, Nothing)
-                Dim intSize As Object = oRequiredSize
+                Dim intSize As Integer = oRequiredSize
                 oDetailData.cbSize = 5
                 oRequiredSize = 0
-                ret = SetupDiGetDeviceInterfaceDetail(hDevInfo, oInterfaceData, oDetailData, CInt(intSize), oRequiredSize, Nothing)
+                ret = SetupDiGetDeviceInterfaceDetail(hDevInfo, oInterfaceData, oDetailData, intSize, oRequiredSize, Nothing)
                 ' The device path is trimmed at its first null character, since the buffer is
                 ' fixed-size.
-                iRet = InStr(CStr(oDetailData.DevicePath), Chr(0)) - 1
+                iRet = InStr(oDetailData.DevicePath, Chr(0)) - 1
 
-                strDevicePath = IIf(iRet, Mid(CStr(oDetailData.DevicePath), 1, iRet), oDetailData.DevicePath)
+                strDevicePath = IIf(iRet, Mid(oDetailData.DevicePath, 1, iRet), oDetailData.DevicePath)
 
                 ' Device interface paths have the form "\\?\USB#VID_xxxx&PID_yyyy#...", so the 17
                 ' characters from position 9 are exactly "VID_0483&PID_A036" for a matching
