@@ -269,7 +269,7 @@ Friend Class OPOSCls
         Dim ret As Integer
         Dim lCntMatch As Integer = 0
         Dim strDeviceId As String
-        Dim strDevicePath As String
+        Dim strMatch As String
 
         Dim blnMoreData As Boolean = True
         ' cbSize is set once. SetupDiEnumDeviceInfo requires it and does not change it between
@@ -289,9 +289,9 @@ Friend Class OPOSCls
                     ' Instance IDs begin "USB\VID_xxxx&PID_yyyy", and 4 + 17 = 21 characters cover
                     ' the prefix plus the VID/PID pair. This ID list must stay the same as the one
                     ' in GetDeviceID, or the count and the index lookup will disagree.
-                    strDevicePath = Left(strDeviceId, 21)
+                    strMatch = Left(strDeviceId, 21)
 
-                    If StrComp("USB\VID_0483&PID_A036", strDevicePath, CompareMethod.Text) = 0 Or StrComp("USB\VID_0483&PID_A049", strDevicePath, CompareMethod.Text) = 0 Or StrComp("USB\VID_0483&PID_A319", strDevicePath, CompareMethod.Text) = 0 Or StrComp("USB\VID_067B&PID_2305", strDevicePath, CompareMethod.Text) = 0 Then
+                    If StrComp("USB\VID_0483&PID_A036", strMatch, CompareMethod.Text) = 0 Or StrComp("USB\VID_0483&PID_A049", strMatch, CompareMethod.Text) = 0 Or StrComp("USB\VID_0483&PID_A319", strMatch, CompareMethod.Text) = 0 Or StrComp("USB\VID_067B&PID_2305", strMatch, CompareMethod.Text) = 0 Then
                         lCntMatch = lCntMatch + 1
                     End If
 
